@@ -11,13 +11,13 @@ Module modMain
             Dim str As String = ""
 
             For Each s As String In My.Application.CommandLineArgs
-                ' Arguments are rejoined so the split below sees the whole line. The last field
-                ' keeps a trailing space.
+                ' Arguments are rejoined so the split below sees the whole line. The space after
+                ' the last one is dropped before the split.
                 str &= s & " "
 
             Next
 
-            cmd = New ArrayList(str.Split(";"c))
+            cmd = New ArrayList(str.Remove(str.Length - 1).Split(";"c))
 
             frmMain.ShowDialog()
 
