@@ -68,7 +68,7 @@ Friend Class frmMain
         Dim intSize As Integer = 17
 
         For i As Integer = 1 To intSize
-            Dim randomInt As Integer = random.Next(0, 35)
+            Dim randomInt As Integer = random.Next(0, chars.Length)
             uid = uid + chars.Substring(randomInt, 1)
         Next
 

@@ -1,0 +1,90 @@
+Public Class SendTests
+    ' The stand-in stores what is PUT to /inbound/Jax/ here (stubs/inbound).
+    Private ReadOnly Inbound As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/inbound/run/www/inbound/Jax"))
+    Private ReadOnly Attachment1 As String = Path.Combine(Path.GetTempPath(), "plan.bin")
+    Private ReadOnly Attachment2 As String = Path.Combine(Path.GetTempPath(), "cut list.bin")
+
+    Public Sub New()
+        File.Delete(FormTests.IniFile)
+        ' 2500 bytes go up as 1024, 1024 and 452.
+        File.WriteAllBytes(Attachment1, Enumerable.Range(0, 2500).Select(Function(i) CByte(i Mod 251)).ToArray())
+        File.WriteAllText(Attachment2, "second")
+    End Sub
+
+    ' Clicks Send on a filled-in form for Jax, closing every message box that opens; returns the
+    ' boxes' captions and texts.
+    Private Function Send(form As frmMain, fromEmail As String, useSsl As Boolean) As List(Of String)
+        form.Show()
+        ' Use SSL first: its change reloads the other fields from submit.ini.
+        form.ckSSL.Checked = useSsl
+        form.txtFromName.Text = "Ann Buyer"
+        form.txtFromEmail.Text = fromEmail
+        form.RB1.Checked = True
+        Dim boxes As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form).ToList()
+                    boxes.Add(box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                    box.Close()
+                Next
+            End Sub
+        timer.Start()
+        form.cmdSend.PerformClick()
+        timer.Dispose()
+        Return boxes
+    End Function
+
+    Private Function NewSummary(before As String()) As String
+        Return Directory.GetFiles(Inbound, "*.txt").Except(before).Single()
+    End Function
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub Send_UploadsAttachmentsAndSummary(useSsl As Boolean)
+        Dim before = Directory.GetFiles(Inbound, "*.txt")
+        cmd = New ArrayList({"PO 7", Attachment1, Attachment2})
+        Using form As New frmMain
+            form.txtMsg.Text = "rush"
+            Assert.Empty(Send(form, "ann@buyer.example", useSsl))
+            Dim id = Path.GetFileNameWithoutExtension(NewSummary(before))
+            Assert.Matches("^[A-Z0-9]{17}$", id)
+            Assert.Equal(File.ReadAllBytes(Attachment1), File.ReadAllBytes(Path.Combine(Inbound, id & "_plan.bin")))
+            Assert.Equal("second", File.ReadAllText(Path.Combine(Inbound, id & "_cut list.bin")))
+            Assert.Equal({"[Order]", "FromEmail=ann@buyer.example", "FromName=Ann Buyer", "SubmitTo=Jax/", "Subject=PO 7", "SubmitID=" & id,
+                          "Attachment1=plan.bin", "Attachment2=cut list.bin", "Message=rush"}, File.ReadAllLines(Path.Combine(Inbound, id & ".txt")))
+            Assert.Equal({"Connecting...", "Create order header...  done", "", "sending...", "   attachment 1...  done", "   attachment 2...  done",
+                          "   Order Info...  done", "", "Closing Connection...", "Complete"}, form.lstStatus.Items.Cast(Of String))
+            Assert.False(File.Exists(AppPath() & id))
+            Assert.Equal("Ann Buyer", GetIniVal("App", "FromName", "", FormTests.IniFile))
+            Assert.Equal("ann@buyer.example", GetIniVal("App", "FromEmail", "", FormTests.IniFile))
+            Assert.Equal("Jax/", GetIniVal("App", "SubmitTo", "", FormTests.IniFile))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Send_StopsAtTheFirstFailedCheck()
+        Dim before = Directory.GetFiles(Inbound)
+        cmd = New ArrayList({"PO 7", Attachment1, "/no/such/file"})
+        Using form As New frmMain
+            Assert.Equal({"CmdSend: Email Can Have Only One From Address"}, Send(form, "ann@buyer.example@other.example", False))
+            Assert.Equal({"CmdSend: File not found: Attachment2"}, Send(form, "ann@buyer.example", False))
+            Assert.Empty(form.lstStatus.Items)
+        End Using
+        Assert.Equal(before, Directory.GetFiles(Inbound))
+        Assert.Equal("", GetIniVal("App", "FromName", "", FormTests.IniFile))
+    End Sub
+
+    <Fact>
+    Public Sub Send_MarksAnUploadThatIsNotCreatedAsFailed()
+        Dim before = Directory.GetFiles(Inbound, "*.txt")
+        ' The same file twice: the second PUT overwrites the first and the server answers 204.
+        cmd = New ArrayList({"PO 7", Attachment1, Attachment1})
+        Using form As New frmMain
+            Assert.Equal({"Upload failed: The file did not upload successfully."}, Send(form, "ann@buyer.example", False))
+            NewSummary(before)
+            Assert.Equal({"   attachment 1...  done", "   attachment 2...Failed", "   Order Info...  done"}, form.lstStatus.Items.Cast(Of String).Skip(4).Take(3))
+        End Using
+    End Sub
+End Class
