@@ -47,7 +47,7 @@ static char *read_file(const char *path)
     return text;
 }
 
-/* The line of key in [app] without its line break, or {NULL, NULL}. *app_end is where a new
+/* What follows key= in [app], up to the line break, or {NULL, NULL}. *app_end is where a new
  * key of app goes, after the section's last line that isn't blank; NULL when there is no [app]. */
 static span find(const char *text, const char *app, const char *key, const char **app_end)
 {
@@ -62,7 +62,7 @@ static span find(const char *text, const char *app, const char *key, const char 
             if (in_app) *app_end = next;
         } else if (in_app && t.s < t.e) {
             const char *eq = memchr(t.s, '=', t.e - t.s);
-            if (eq && same(trim(t.s, eq), key)) return (span){ s, e[-1] == '\r' ? e - 1 : e };
+            if (eq && same(trim(t.s, eq), key)) return (span){ eq + 1, e[-1] == '\r' ? e - 1 : e };
             *app_end = next;
         }
         s = next;
@@ -79,8 +79,8 @@ short GetPrivateProfileStringA(const char *app, const char *key, const char *def
     const char *app_end;
     span value = { def, def + strlen(def) };
     if (text) {
-        span line = find(text, app, key, &app_end);
-        if (line.s) value = trim(memchr(line.s, '=', line.e - line.s) + 1, line.e);
+        span found = find(text, app, key, &app_end);
+        if (found.s) value = trim(found.s, found.e);
     }
     size_t n = value.e - value.s;
     if (n > (size_t)size - 1) n = size - 1;
@@ -98,14 +98,13 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
     char *path = unix_path(file), *text = read_file(path);
     if (!text) text = strdup("");
     const char *app_end;
-    span line = find(text, app, key, &app_end);
+    span found = find(text, app, key, &app_end);
     FILE *f = fopen(path, "wb");
     free(path);
     if (!f) { free(text); return 0; }
-    if (line.s) {
-        const char *eq = memchr(line.s, '=', line.e - line.s);
-        fwrite(text, 1, eq + 1 - text, f);
-        fprintf(f, "%s%s", value, line.e);
+    if (found.s) {
+        fwrite(text, 1, found.s - text, f);
+        fprintf(f, "%s%s", value, found.e);
     } else if (app_end) {
         fwrite(text, 1, app_end - text, f);
         fprintf(f, "%s=%s\r\n%s", key, value, app_end);
