@@ -10,6 +10,12 @@ Friend Class frmMain
 		InitializeComponent()
 	End Sub
 
+    ' UploadFile blocks this thread in Mono's HttpWebRequest, whose tasks can wait to resume on a
+    ' Windows Forms context of this thread and hang; the form's controls install none.
+    Shared Sub New()
+        WindowsFormsSynchronizationContext.AutoInstall = False
+    End Sub
+
     Public Const User As String = "OrderFTP"
     Public Const pass As String = "<password>"
     Public Const url As String = "www.examplemetals.example/inbound/"

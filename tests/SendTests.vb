@@ -1,6 +1,7 @@
 Public Class SendTests
     ' The stand-in stores what is PUT to /inbound/Jax/ here (stubs/inbound).
     Private ReadOnly Inbound As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/inbound/run/www/inbound/Jax"))
+    Private ReadOnly DevFolder As String = Path.Combine(Inbound, "../Dev")
     Private ReadOnly Attachment1 As String = Path.Combine(Path.GetTempPath(), "plan.bin")
     Private ReadOnly Attachment2 As String = Path.Combine(Path.GetTempPath(), "cut list.bin")
 
@@ -11,15 +12,15 @@ Public Class SendTests
         File.WriteAllText(Attachment2, "second")
     End Sub
 
-    ' Clicks Send on a filled-in form for Jax, closing every message box that opens; returns the
-    ' boxes' captions and texts.
-    Private Function Send(form As frmMain, fromEmail As String, useSsl As Boolean) As List(Of String)
+    ' Clicks Send on a filled-in form for the destination, closing every message box that opens;
+    ' returns the boxes' captions and texts.
+    Private Function Send(form As frmMain, destination As RadioButton, fromEmail As String, useSsl As Boolean) As List(Of String)
         form.Show()
         ' Use SSL first: its change reloads the other fields from submit.ini.
         form.ckSSL.Checked = useSsl
         form.txtFromName.Text = "Ann Buyer"
         form.txtFromEmail.Text = fromEmail
-        form.RB1.Checked = True
+        destination.Checked = True
         Dim boxes As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
@@ -47,7 +48,7 @@ Public Class SendTests
         cmd = New ArrayList({"PO 7", Attachment1, Attachment2})
         Using form As New frmMain
             form.txtMsg.Text = "rush"
-            Assert.Empty(Send(form, "ann@buyer.example", useSsl))
+            Assert.Empty(Send(form, form.RB1, "ann@buyer.example", useSsl))
             Dim id = Path.GetFileNameWithoutExtension(NewSummary(before))
             Assert.Matches("^[A-Z0-9]{17}$", id)
             Assert.Equal(File.ReadAllBytes(Attachment1), File.ReadAllBytes(Path.Combine(Inbound, id & "_plan.bin")))
@@ -68,8 +69,8 @@ Public Class SendTests
         Dim before = Directory.GetFiles(Inbound)
         cmd = New ArrayList({"PO 7", Attachment1, "/no/such/file"})
         Using form As New frmMain
-            Assert.Equal({"CmdSend: Email Can Have Only One From Address"}, Send(form, "ann@buyer.example@other.example", False))
-            Assert.Equal({"CmdSend: File not found: Attachment2"}, Send(form, "ann@buyer.example", False))
+            Assert.Equal({"CmdSend: Email Can Have Only One From Address"}, Send(form, form.RB1, "ann@buyer.example@other.example", False))
+            Assert.Equal({"CmdSend: File not found: Attachment2"}, Send(form, form.RB1, "ann@buyer.example", False))
             Assert.Empty(form.lstStatus.Items)
         End Using
         Assert.Equal(before, Directory.GetFiles(Inbound))
@@ -78,13 +79,18 @@ Public Class SendTests
 
     <Fact>
     Public Sub Send_MarksAnUploadThatIsNotCreatedAsFailed()
-        Dim before = Directory.GetFiles(Inbound, "*.txt")
-        ' The same file twice: the second PUT overwrites the first and the server answers 204.
-        cmd = New ArrayList({"PO 7", Attachment1, Attachment1})
-        Using form As New frmMain
-            Assert.Equal({"Upload failed: The file did not upload successfully."}, Send(form, "ann@buyer.example", False))
-            NewSummary(before)
-            Assert.Equal({"   attachment 1...  done", "   attachment 2...Failed", "   Order Info...  done"}, form.lstStatus.Items.Cast(Of String).Skip(4).Take(3))
-        End Using
+        ' Without its folder, the server can't store the files and answers 500.
+        Directory.Delete(DevFolder)
+        cmd = New ArrayList({"PO 7", Attachment1, Attachment2})
+        Try
+            Using form As New frmMain
+                Dim boxes = Send(form, form.RB4, "ann@buyer.example", False)
+                Assert.Equal(3, boxes.Count)
+                Assert.All(boxes, Sub(box) Assert.Matches("^: An error occurred while attempting to Upload the file\.[\s\S]*\(500\)", box))
+                Assert.Equal({"   attachment 1...Failed", "   attachment 2...Failed", "   Order Info...Failed"}, form.lstStatus.Items.Cast(Of String).Skip(4).Take(3))
+            End Using
+        Finally
+            Directory.CreateDirectory(DevFolder)
+        End Try
     End Sub
 End Class
