@@ -34,8 +34,7 @@ Friend Class frmMain
     End Function
 
     Private Sub fillDefaults()
-        ' If the ini value below changes ckSSL, its CheckedChanged handler runs this method again
-        ' and redraws the label.
+        ' If the ini value below changes ckSSL, its CheckedChanged handler redraws the label.
         lblUrl.Text = http() & url
         lblNet.Text = "WebDAV .net2"
         '--- from sender
@@ -200,6 +199,8 @@ Friend Class frmMain
             aStatus("Complete")
             System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
         Catch ex As Exception
+            cmdSend.Enabled = True
+            System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MessageBox.Show(ex.Message, "CmdSend", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -216,12 +217,11 @@ Friend Class frmMain
         blndNum.Positions = posSPots
         linGrBrush.Blend = blndNum
         e.Graphics.FillRectangle(linGrBrush, 0, 0, Panel1.Width, Panel1.Height)
+        linGrBrush.Dispose()
     End Sub
 
     Private Sub ckSSL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckSSL.CheckedChanged
-        ' UseSSL is written before fillDefaults reads it back, so the reload does not flip the
-        ' box.
         SetIniVal("App", "UseSSL", ckSSL.Checked, myIni)
-        fillDefaults()
+        lblUrl.Text = http() & url
     End Sub
 End Class

@@ -68,9 +68,10 @@ Module modUpload
             mResponse.Close()
             mResponse = Nothing
 
-            ' Success needs every byte read and a 201 Created reply, so a 200 or 204 from
-            ' overwriting counts as failed.
-            If mTotalBytesRead = mFileSize AndAlso mResponseCode = System.Net.HttpStatusCode.Created Then
+            ' Success needs every byte read and a 201 Created reply, or the 200 or 204 that a server
+            ' gives when it overwrites a file.
+            If mTotalBytesRead = mFileSize AndAlso (mResponseCode = System.Net.HttpStatusCode.Created OrElse
+                mResponseCode = System.Net.HttpStatusCode.OK OrElse mResponseCode = System.Net.HttpStatusCode.NoContent) Then
                 mReturn = "  done"
             Else
                 MessageBox.Show("The file did not upload successfully.", "Upload failed", MessageBoxButtons.OK, MessageBoxIcon.Warning)

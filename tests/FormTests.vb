@@ -19,16 +19,18 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub UseSSL_IsSavedAndSwitchesTheAddress()
+    Public Sub UseSSL_IsSavedAndSwitchesTheAddressKeepingTypedFields()
         File.Delete(IniFile)
         cmd = New ArrayList({"PO 7", "a", "b"})
         Using form As New frmMain
             form.Show()
             Assert.True(form.ckSSL.Checked)
             Assert.Equal("HTTPS://www.examplemetals.example/inbound/", form.lblUrl.Text)
+            form.txtFromName.Text = "Ann Buyer"
             form.ckSSL.Checked = False
             Assert.Equal("False", GetIniVal("App", "UseSSL", "", IniFile))
             Assert.Equal("HTTP://www.examplemetals.example/inbound/", form.lblUrl.Text)
+            Assert.Equal("Ann Buyer", form.txtFromName.Text)
             form.ckSSL.Checked = True
             Assert.Equal("True", GetIniVal("App", "UseSSL", "", IniFile))
             Assert.Equal("HTTPS://www.examplemetals.example/inbound/", form.lblUrl.Text)

@@ -16,7 +16,6 @@ Public Class SendTests
     ' returns the boxes' captions and texts.
     Private Function Send(form As frmMain, destination As RadioButton, fromEmail As String, useSsl As Boolean) As List(Of String)
         form.Show()
-        ' Use SSL first: its change reloads the other fields from submit.ini.
         form.ckSSL.Checked = useSsl
         form.txtFromName.Text = "Ann Buyer"
         form.txtFromEmail.Text = fromEmail
@@ -75,6 +74,31 @@ Public Class SendTests
         End Using
         Assert.Equal(before, Directory.GetFiles(Inbound))
         Assert.Equal("", GetIniVal("App", "FromName", "", FormTests.IniFile))
+    End Sub
+
+    <Fact>
+    Public Sub Send_CountsAnOverwriteAsDone()
+        ' Both attachments go up as <ID>_plan.bin, so the second overwrites the first (204). Mono's
+        ' client now and then aborts its own write when a 204 comes back fast, which ends Send in
+        ' a CmdSend box before the reply is read; only a reply counted as failed is looked for.
+        cmd = New ArrayList({"PO 7", Attachment1, Attachment1})
+        Using form As New frmMain
+            Dim boxes = Send(form, form.RB1, "ann@buyer.example", False)
+            Assert.DoesNotContain("Upload failed: The file did not upload successfully.", boxes)
+            Assert.Equal("   attachment 2...", CStr(form.lstStatus.Items(5)).Replace("  done", ""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Send_CanBeRetriedAfterAStepThrows()
+        cmd = New ArrayList({"PO 7", Attachment1, Attachment2})
+        Using form As New frmMain
+            Using held As New FileStream(Attachment2, FileMode.Open, FileAccess.Read, FileShare.None)
+                Assert.Equal({"CmdSend: Sharing violation on path " & Attachment2}, Send(form, form.RB1, "ann@buyer.example", False))
+            End Using
+            Assert.Empty(Send(form, form.RB1, "ann@buyer.example", False))
+            Assert.Equal("Complete", form.lstStatus.Items(form.lstStatus.Items.Count - 1))
+        End Using
     End Sub
 
     <Fact>
