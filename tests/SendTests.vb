@@ -91,6 +91,7 @@ Public Class SendTests
 
     <Fact>
     Public Sub Send_CanBeRetriedAfterAStepThrows()
+        ' While another program holds attachment 2 open, UploadFile can't open it and throws.
         cmd = New ArrayList({"PO 7", Attachment1, Attachment2})
         Using form As New frmMain
             Using held As New FileStream(Attachment2, FileMode.Open, FileAccess.Read, FileShare.None)
