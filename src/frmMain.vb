@@ -125,16 +125,16 @@ Friend Class frmMain
     End Function
     Private Sub buildHeader()
         Using fs As New System.IO.FileStream(AppPath() + mFile, IO.FileMode.Create, IO.FileAccess.Write)
-            Using Sr As New System.IO.StreamWriter(fs)
-                Sr.WriteLine("[Order]")
-                Sr.WriteLine("FromEmail=" & txtFromEmail.Text)
-                Sr.WriteLine("FromName=" & txtFromName.Text)
-                Sr.WriteLine("SubmitTo=" & SubmitFolder())
-                Sr.WriteLine("Subject=" & txtSubject.Text)
-                Sr.WriteLine("SubmitID=" & mFile)
-                Sr.WriteLine("Attachment1=" & myFileName(cmd(1)))
-                Sr.WriteLine("Attachment2=" & myFileName(cmd(2)))
-                Sr.WriteLine("Message=" & txtMsg.Text)
+            Using Sw As New System.IO.StreamWriter(fs)
+                Sw.WriteLine("[Order]")
+                Sw.WriteLine("FromEmail=" & txtFromEmail.Text)
+                Sw.WriteLine("FromName=" & txtFromName.Text)
+                Sw.WriteLine("SubmitTo=" & SubmitFolder())
+                Sw.WriteLine("Subject=" & txtSubject.Text)
+                Sw.WriteLine("SubmitID=" & mFile)
+                Sw.WriteLine("Attachment1=" & myFileName(cmd(1)))
+                Sw.WriteLine("Attachment2=" & myFileName(cmd(2)))
+                Sw.WriteLine("Message=" & txtMsg.Text)
             End Using
         End Using
         ' This adds "done" to the "Create order header..." line.
@@ -210,12 +210,12 @@ Friend Class frmMain
         linGrBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(Panel1.Width, 0), Color.Silver, Color.White)
         ' The factors hold Silver across the first 30% of the width, then fade to White at the
         ' right edge.
-        Dim posClrVals() As Single = New Single() {0, 0, 1.0F}
-        Dim posSPots() As Single = New Single() {0, 0.3, 1.0F}
-        Dim blndNum As New System.Drawing.Drawing2D.Blend()
-        blndNum.Factors = posClrVals
-        blndNum.Positions = posSPots
-        linGrBrush.Blend = blndNum
+        Dim blendFactors() As Single = New Single() {0, 0, 1.0F}
+        Dim blendPositions() As Single = New Single() {0, 0.3, 1.0F}
+        Dim blend As New System.Drawing.Drawing2D.Blend()
+        blend.Factors = blendFactors
+        blend.Positions = blendPositions
+        linGrBrush.Blend = blend
         e.Graphics.FillRectangle(linGrBrush, 0, 0, Panel1.Width, Panel1.Height)
         linGrBrush.Dispose()
     End Sub
