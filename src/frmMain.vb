@@ -42,7 +42,7 @@ Friend Class frmMain
         txtFromEmail.Text = GetIniVal("App", "FromEmail", "", myIni)
         txtFromName.Text = GetIniVal("App", "FromName", "", myIni)
         '--- submit template
-        Dim s As String = (GetIniVal("App", "SubmitTo", "", myIni))
+        Dim s As String = GetIniVal("App", "SubmitTo", "", myIni)
         ' Option Compare Text makes these matches case-insensitive.
         RB1.Checked = (s = "Jax/")
         RB2.Checked = (s = "Indy/")
@@ -95,9 +95,7 @@ Friend Class frmMain
     ''' Appends text to the last status line, so aStatus must have added a line first.
     ''' </summary>
     Private Sub uStatus(ByRef updateStatus As Object)
-        Dim i As Short
-        i = lstStatus.Items.Count - 1
-        lstStatus.Items.Item(i) += updateStatus
+        lstStatus.Items.Item(lstStatus.Items.Count - 1) += updateStatus
     End Sub
     Private Function SubmitFolder() As String
 

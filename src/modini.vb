@@ -36,12 +36,8 @@ Module modINI
 
     Public Function SetIniVal(ByRef strAppName As String, ByRef strKeyName As String, ByRef strData As String, ByRef strIniFileName As String) As Boolean
 
-        Dim strReturn As String
-        Dim intCount As Integer
         Dim intSize As Short
 
-        strReturn = Space(128) 'allocate return space
-        intCount = Len(strReturn) 'size of string
         intSize = WriteIniInfo(strAppName, strKeyName, strData, strIniFileName)
         ' WritePrivateProfileString returns nonzero on success, so CBool turns that into True and
         ' zero into False.
