@@ -103,7 +103,7 @@ Public Class SendTests
     End Sub
 
     <Fact>
-    Public Sub Send_MarksAnUploadThatIsNotCreatedAsFailed()
+    Public Sub Send_MarksAnUploadTheServerRefusesAsFailed()
         ' Without its folder, the server can't store the files and answers 500.
         Directory.Delete(DevFolder)
         cmd = New ArrayList({"PO 7", Attachment1, Attachment2})
